@@ -6,6 +6,12 @@ Imports System.IO
 ''' </summary>
 Public Class Form1
 
+    ' Start time of the session being timed, set by Button1_Click.
+    Private thisday As DateTime
+    ' Last answers to the Inserisci menu's input boxes.
+    Private clienteselezionato As String
+    Private nomepratica As String
+
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
 
