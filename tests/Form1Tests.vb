@@ -10,6 +10,7 @@ Public Class Form1Tests
         ClearData()
     End Sub
 
+    ' Closes Form2 too, so that the next test gets a new default instance.
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each form In Application.OpenForms.Cast(Of Form).ToList()
             form.Dispose()
@@ -24,7 +25,7 @@ Public Class Form1Tests
             Assert.Equal({"Contenzioso", "Contabilità"}, Lines("pratiche", "cliente.csv"))
             Assert.Empty(Lines("clienti", "cliente.csv"))
             Assert.True(Directory.Exists(DataPath("report")))
-            Assert.Equal({"cliente.csv"}, Items(form, "ComboBox1"))
+            Assert.Equal({"cliente.csv"}, form.ComboBox1.Items.Cast(Of String))
         End Using
 
         File.WriteAllText(DataPath("clienti", "cliente.csv"), "Contenzioso;00:10:00;a;b" & vbCrLf)
@@ -32,37 +33,37 @@ Public Class Form1Tests
         Using form = Start()
             Assert.Equal({"Contenzioso;00:10:00;a;b"}, Lines("clienti", "cliente.csv"))
             Assert.Equal({"Contenzioso", "Contabilità"}, Lines("pratiche", "cliente.csv"))
-            Assert.Equal({"Rossi.csv", "cliente.csv"}, Items(form, "ComboBox1").OrderBy(Function(s) s, StringComparer.Ordinal))
+            Assert.Equal({"Rossi.csv", "cliente.csv"}, form.ComboBox1.Items.Cast(Of String).OrderBy(Function(s) s, StringComparer.Ordinal))
         End Using
     End Sub
 
     <Fact>
     Public Sub ChoosingClientListsCasesAndChoosingCaseEnablesAvvia()
         Using form = Start()
-            Ctl(form, "ComboBox1").SelectedIndex = 0
-            Assert.Equal({"Contenzioso", "Contabilità"}, Items(form, "ComboBox2"))
-            Assert.False(Ctl(form, "Button1").Enabled)
-            Ctl(form, "ComboBox2").SelectedIndex = 1
-            Assert.True(Ctl(form, "Button1").Enabled)
+            form.ComboBox1.SelectedIndex = 0
+            Assert.Equal({"Contenzioso", "Contabilità"}, form.ComboBox2.Items.Cast(Of String))
+            Assert.False(form.Button1.Enabled)
+            form.ComboBox2.SelectedIndex = 1
+            Assert.True(form.Button1.Enabled)
         End Using
     End Sub
 
     <Fact>
     Public Sub AvviaThenArrestaLogsSessionToClientAndReport()
         Using form = Start()
-            Ctl(form, "ComboBox1").SelectedIndex = 0
-            Ctl(form, "ComboBox2").SelectedIndex = 0
-            Ctl(form, "Button1").PerformClick()
-            Dim start As String = Ctl(form, "Button1").Text
+            form.ComboBox1.SelectedIndex = 0
+            form.ComboBox2.SelectedIndex = 0
+            form.Button1.PerformClick()
+            Dim start = form.Button1.Text
             Assert.False(form.Visible)
             Threading.Thread.Sleep(1100)
             form.Show()
-            Dim seen = Answering(Sub() Ctl(form, "Button2").PerformClick())
+            Dim seen = Answering(AddressOf form.Button2.PerformClick)
 
             Dim row = Assert.Single(Lines("clienti", "cliente.csv")).Split(";"c)
             Assert.Equal("Contenzioso", row(0))
-            Assert.InRange(TimeSpan.Parse(row(1)).TotalSeconds, 1, 2)
             Assert.Matches("^\d\d:\d\d:\d\d$", row(1))
+            Assert.InRange(TimeSpan.Parse(row(1)).TotalSeconds, 1, 2)
             Assert.Equal(start, row(2))
             Assert.True(Date.Parse(row(3)) > Date.Parse(start))
             Assert.Equal({"cliente.csv;Contenzioso;" & start & ";" & row(3) & ";" & row(1)},
@@ -72,31 +73,30 @@ Public Class Form1Tests
             Assert.Contains("Cliente: cliente.csv", summary)
             Assert.Contains("Pratica: Contenzioso", summary)
             Assert.Contains("Tempo impiegato: " & row(1), summary)
-            Assert.False(Ctl(form, "Button2").Enabled)
+            Assert.False(form.Button2.Enabled)
         End Using
     End Sub
 
     <Fact>
     Public Sub AvviaWithoutCaseWarnsAndStartsNothing()
         Using form = Start()
-            Ctl(form, "Button1").Enabled = True
-            Dim seen = Answering(Sub() Ctl(form, "Button1").PerformClick())
-            Assert.Contains("Devi prima scegliere il cliente e la pratica", Assert.Single(seen))
+            form.Button1.Enabled = True
+            Assert.Contains("Devi prima scegliere il cliente e la pratica", Assert.Single(Answering(AddressOf form.Button1.PerformClick)))
             Assert.True(form.Visible)
-            Assert.Equal("Avvia", Ctl(form, "Button1").Text)
-            Assert.False(Ctl(form, "Button2").Enabled)
+            Assert.Equal("Avvia", form.Button1.Text)
+            Assert.False(form.Button2.Enabled)
         End Using
     End Sub
 
     <Fact>
     Public Sub NuovoClienteMakesItsFilesAndListsIt()
         Using form = Start()
-            Menu(form, "InserisciNuovoClienteToolStripMenuItem", "Rossi")
+            Answering(AddressOf form.InserisciNuovoClienteToolStripMenuItem.PerformClick, "Rossi")
             Assert.Empty(Lines("clienti", "Rossi.csv"))
             Assert.Equal({"Pratica Generica"}, Lines("pratiche", "Rossi.csv"))
-            Assert.Contains("Rossi.csv", Items(form, "ComboBox1"))
+            Assert.Contains("Rossi.csv", form.ComboBox1.Items.Cast(Of String))
 
-            Menu(form, "InserisciNuovoClienteToolStripMenuItem", "")
+            Answering(AddressOf form.InserisciNuovoClienteToolStripMenuItem.PerformClick, "")
             Assert.Equal(2, Directory.GetFiles(DataPath("clienti")).Length)
             Assert.Equal(2, Directory.GetFiles(DataPath("pratiche")).Length)
         End Using
@@ -105,26 +105,25 @@ Public Class Form1Tests
     <Fact>
     Public Sub NuovaPraticaAppendsCaseAndListsIt()
         Using form = Start()
-            Dim seen = Menu(form, "NuovaPraticaToolStripMenuItem")
-            Assert.Contains("Devi prima scegliere il cliente", Assert.Single(seen))
+            Assert.Contains("Devi prima scegliere il cliente", Assert.Single(Answering(AddressOf form.NuovaPraticaToolStripMenuItem.PerformClick)))
             Assert.Equal(2, Lines("pratiche", "cliente.csv").Length)
 
-            Ctl(form, "ComboBox1").SelectedIndex = 0
-            Menu(form, "NuovaPraticaToolStripMenuItem", "Successione")
+            form.ComboBox1.SelectedIndex = 0
+            Answering(AddressOf form.NuovaPraticaToolStripMenuItem.PerformClick, "Successione")
             Assert.Equal({"Contenzioso", "Contabilità", "Successione"}, Lines("pratiche", "cliente.csv"))
-            Assert.Equal({"Contenzioso", "Contabilità", "Successione"}, Items(form, "ComboBox2"))
+            Assert.Equal({"Contenzioso", "Contabilità", "Successione"}, form.ComboBox2.Items.Cast(Of String))
         End Using
     End Sub
 
     <Fact>
     Public Sub ModificaEdEsaminaShowsClientSessionsInForm2()
         Using form = Start()
-            Assert.Contains("Non hai selezionato il cliente", Assert.Single(Menu(form, "DaImplementareToolStripMenuItem")))
+            Assert.Contains("Non hai selezionato il cliente", Assert.Single(Answering(AddressOf form.DaImplementareToolStripMenuItem.PerformClick)))
 
             File.WriteAllText(DataPath("clienti", "cliente.csv"), "Contenzioso;00:10:00;a;b" & vbCrLf & "Contabilità;01:00:00;c;d" & vbCrLf)
-            Ctl(form, "ComboBox1").SelectedIndex = 0
-            Menu(form, "DaImplementareToolStripMenuItem")
-            Dim grid As DataGridView = Ctl(Application.OpenForms("Form2"), "DataGridView1")
+            form.ComboBox1.SelectedIndex = 0
+            form.DaImplementareToolStripMenuItem.PerformClick()
+            Dim grid = CType(Application.OpenForms("Form2"), Form2).DataGridView1
             Dim rows = grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).
                 Select(Function(r) String.Join(";", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value)))
             Assert.Equal({"Contenzioso;00:10:00;a;b", "Contabilità;01:00:00;c;d"}, rows)
@@ -134,7 +133,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub LeggimiShowsNoticeAgain()
         Using form = Start()
-            Assert.Contains("Avvia", Assert.Single(Menu(form, "LeggimiToolStripMenuItem")))
+            Assert.Contains("Avvia", Assert.Single(Answering(AddressOf form.LeggimiToolStripMenuItem.PerformClick)))
             Assert.True(form.Visible)
         End Using
     End Sub
@@ -142,7 +141,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub SchedaClienteWithoutClientSaysSo()
         Using form = Start()
-            Assert.Contains("Non hai selezionato il cliente", Assert.Single(Menu(form, "SchedaClienteToolStripMenuItem")))
+            Assert.Contains("Non hai selezionato il cliente", Assert.Single(Answering(AddressOf form.SchedaClienteToolStripMenuItem.PerformClick)))
         End Using
     End Sub
 

@@ -8,6 +8,10 @@ Module Ui
         Return Path.Combine(Application.StartupPath, Path.Combine(parts))
     End Function
 
+    Function Lines(ParamArray parts() As String) As String()
+        Return File.ReadAllLines(DataPath(parts))
+    End Function
+
     ' Each test starts from empty clienti, pratiche and report folders.
     Sub ClearData()
         For Each folder In {"clienti", "pratiche", "report"}
@@ -20,18 +24,17 @@ Module Ui
     Function Answering(action As Action, ParamArray typed() As String) As List(Of String)
         Dim seen As New List(Of String)
         Dim handled As New HashSet(Of Form)
-        Dim next_ = 0
+        Dim answered = 0
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
-                For Each dialog In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso Not handled.Contains(f)).ToList()
-                    handled.Add(dialog)
+                For Each dialog In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso handled.Add(f)).ToList()
                     ' Mono's message box paints its message from a private field.
                     seen.Add(dialog.Text & vbLf & String.Join(vbLf, dialog.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
                         Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) fi.GetValue(dialog))))
                     Dim controls = All(dialog)
                     Dim box = controls.OfType(Of TextBox).FirstOrDefault()
-                    If box IsNot Nothing Then box.Text = typed(next_) : next_ += 1
+                    If box IsNot Nothing Then box.Text = typed(answered) : answered += 1
                     controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
                 Next
             End Sub
@@ -51,28 +54,11 @@ Module Ui
     ' Shows a new Form1, answering OK to the notice of its Load; seen gets the dialogs' texts.
     Function Start(Optional ByRef seen As List(Of String) = Nothing) As Form1
         Dim form As New Form1()
+        ' Mono's NotifyIcon(IContainer) leaves the form's container, so the form's Dispose misses
+        ' it, and its finalizer would touch the closed display at exit.
+        AddHandler form.Disposed, Sub() form.NotifyIcon1.Dispose()
         seen = Answering(AddressOf form.Show)
         Return form
-    End Function
-
-    ' A control of the form by its name, late bound.
-    Function Ctl(form As Form, name As String) As Object
-        Return form.Controls.Find(name, True)(0)
-    End Function
-
-    ' The items of a list of the form.
-    Function Items(form As Form, name As String) As String()
-        Return CType(Ctl(form, name), ComboBox).Items.Cast(Of String).ToArray()
-    End Function
-
-    ' Clicks an item of one of the form's menus, answering the dialogs it opens.
-    Function Menu(form As Form, name As String, ParamArray typed() As String) As List(Of String)
-        Dim item = form.MainMenuStrip.Items.Cast(Of ToolStripMenuItem).SelectMany(Function(m) m.DropDownItems.Cast(Of ToolStripItem)).First(Function(i) i.Name = name)
-        Return Answering(AddressOf item.PerformClick, typed)
-    End Function
-
-    Function Lines(ParamArray parts() As String) As String()
-        Return File.ReadAllLines(DataPath(parts))
     End Function
 
 End Module
