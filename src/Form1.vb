@@ -36,9 +36,9 @@ Public Class Form1
         Dim thisdaystop As DateTime
         thisdaystop = DateTime.Now
         Button2.Text = thisdaystop.ToString
-        ' The "hh" specifier shows only the hours part of the TimeSpan and leaves out days, so 26
-        ' h 3 min 4 s is written as "02:03:04".
-        Dim workdayhour = thisdaystop.Subtract(thisday).ToString("hh\:mm\:ss")
+        ' Hours are counted from TotalHours, so days are kept: 26 h 3 min 4 s is written as
+        ' "26:03:04".
+        Dim workdayhour = Int(thisdaystop.Subtract(thisday).TotalHours).ToString("00") + thisdaystop.Subtract(thisday).ToString("\:mm\:ss")
 
         ' ComboBox1 items are file names that already end in ".csv", so no extension is added.
         ' Start and stop times are read back from the button captions, which must still hold them
@@ -117,14 +117,18 @@ Application.StartupPath + "\clienti", FileIO.SearchOption.SearchTopLevelOnly, "*
         clienteselezionato = InputBox("Inserisci il nuovo cliente", "Box per l'inserimento dei nuovi clienti", "Inserisci il nome")
         If clienteselezionato = "" Then Exit Sub
         ' Appending an empty string creates the file if it is missing and keeps it unchanged if it
-        ' exists. The list is then rebuilt from the folder so the new client shows up.
+        ' exists. The list is then rebuilt from the folder so the new client shows up, and the
+        ' chosen client and case are chosen again.
         My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\clienti\" + clienteselezionato + ".csv", "", True)
         My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\pratiche\" + clienteselezionato + ".csv", "Pratica Generica" + Chr(13) + Chr(10), True)
+        Dim cliente = ComboBox1.SelectedItem, pratica = ComboBox2.SelectedItem
         ComboBox1.Items.Clear()
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(
 Application.StartupPath + "\clienti\", FileIO.SearchOption.SearchTopLevelOnly, "*.csv")
             ComboBox1.Items.Add(My.Computer.FileSystem.GetFileInfo(foundFile).Name)
         Next foundFile
+        ComboBox1.SelectedItem = cliente
+        ComboBox2.SelectedItem = pratica
     End Sub
 
     Private Sub NuovaPraticaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NuovaPraticaToolStripMenuItem.Click
@@ -167,6 +171,7 @@ Application.StartupPath + "\clienti\", FileIO.SearchOption.SearchTopLevelOnly, "
 
             Form2.DataGridView1.Rows.Add(currentRow)
         End While
+        MyReader.Close()
         Form2.Show()
 
     End Sub

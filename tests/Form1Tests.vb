@@ -91,10 +91,15 @@ Public Class Form1Tests
     <Fact>
     Public Sub NuovoClienteMakesItsFilesAndListsIt()
         Using form = Start()
+            form.ComboBox1.SelectedIndex = 0
+            form.ComboBox2.SelectedIndex = 0
             Answering(AddressOf form.InserisciNuovoClienteToolStripMenuItem.PerformClick, "Rossi")
             Assert.Empty(Lines("clienti", "Rossi.csv"))
             Assert.Equal({"Pratica Generica"}, Lines("pratiche", "Rossi.csv"))
             Assert.Contains("Rossi.csv", form.ComboBox1.Items.Cast(Of String))
+            ' The chosen client and case stay chosen, so Arresta can log to them.
+            Assert.Equal("cliente.csv", form.ComboBox1.SelectedItem)
+            Assert.Equal("Contenzioso", form.ComboBox2.SelectedItem)
 
             Answering(AddressOf form.InserisciNuovoClienteToolStripMenuItem.PerformClick, "")
             Assert.Equal(2, Directory.GetFiles(DataPath("clienti")).Length)
