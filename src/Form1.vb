@@ -142,12 +142,15 @@ Application.StartupPath + "\clienti\", FileIO.SearchOption.SearchTopLevelOnly, "
         If nomepratica = "" Then Exit Sub
         My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\pratiche\" & ComboBox1.SelectedItem, nomepratica + Chr(13) + Chr(10), True)
 
+        ' The chosen case stays chosen, as Arresta logs to it.
+        Dim pratica = ComboBox2.SelectedItem
         ComboBox2.Items.Clear()
 
         Dim pratiche() As String
         pratiche = System.IO.File.ReadAllLines(Application.StartupPath + "\pratiche\" & ComboBox1.SelectedItem)
 
         ComboBox2.Items.AddRange(pratiche)
+        ComboBox2.SelectedItem = pratica
     End Sub
 
 

@@ -114,9 +114,11 @@ Public Class Form1Tests
             Assert.Equal(2, Lines("pratiche", "cliente.csv").Length)
 
             form.ComboBox1.SelectedIndex = 0
+            form.ComboBox2.SelectedIndex = 1
             Answering(AddressOf form.NuovaPraticaToolStripMenuItem.PerformClick, "Successione")
             Assert.Equal({"Contenzioso", "Contabilità", "Successione"}, Lines("pratiche", "cliente.csv"))
             Assert.Equal({"Contenzioso", "Contabilità", "Successione"}, form.ComboBox2.Items.Cast(Of String))
+            Assert.Equal("Contabilità", form.ComboBox2.SelectedItem)
         End Using
     End Sub
 
