@@ -29,7 +29,7 @@ Public Class Form1
 
         ' The form stays hidden until the tray icon is double-clicked.
         Hide()
-        NotifyIcon1.ShowBalloonTip(5000, "IO sto lavorando, TU?", "Orario di inizio: " + thisday.ToString + Chr(13) + Chr(10) + "Premi due volte l'icona nella barra per mostrarmi", ToolTipIcon.Info)
+        NotifyIcon1.ShowBalloonTip(5000, "IO sto lavorando, TU?", "Orario di inizio: " + thisday.ToString + vbCrLf + "Premi due volte l'icona nella barra per mostrarmi", ToolTipIcon.Info)
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -43,12 +43,12 @@ Public Class Form1
         ' ComboBox1 items are file names that already end in ".csv", so no extension is added.
         ' Start and stop times are read back from the button captions, which must still hold them
         ' here; they are reset only after both writes.
-        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\clienti\" & ComboBox1.SelectedItem, ComboBox2.SelectedItem.ToString + ";" + workdayhour + ";" + Button1.Text + ";" + Button2.Text + Chr(13) + Chr(10), True)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\clienti\" & ComboBox1.SelectedItem, ComboBox2.SelectedItem.ToString + ";" + workdayhour + ";" + Button1.Text + ";" + Button2.Text + vbCrLf, True)
         ' The report file is named after the stop date (ddMMyyyy), so a session that crosses
         ' midnight goes into the stop day's file.
         My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\report\" + DateTime.Now.ToString("ddMMyyyy") + ".csv", ComboBox1.SelectedItem & ";" & ComboBox2.SelectedItem & ";" & Button1.Text & ";" & Button2.Text & ";" & workdayhour & vbCrLf, True)
 
-        MsgBox("Cliente: " + ComboBox1.SelectedItem.ToString() + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "Pratica: " + ComboBox2.SelectedItem.ToString() + Chr(13) + Chr(10) + Chr(13) + Chr(10) + "Tempo impiegato: " + workdayhour, , "Riepilogo Operazione")
+        MsgBox("Cliente: " + ComboBox1.SelectedItem.ToString() + vbCrLf + vbCrLf + "Pratica: " + ComboBox2.SelectedItem.ToString() + vbCrLf + vbCrLf + "Tempo impiegato: " + workdayhour, , "Riepilogo Operazione")
 
         Button1.Text = "Avvia"
         Button2.Text = "Ferma"
@@ -68,7 +68,7 @@ Public Class Form1
             My.Computer.FileSystem.CreateDirectory(Application.StartupPath + "\pratiche")
             My.Computer.FileSystem.CreateDirectory(Application.StartupPath + "\clienti")
             My.Computer.FileSystem.CreateDirectory(Application.StartupPath + "\report")
-            My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\pratiche\cliente.csv", "Contenzioso" + Chr(13) + Chr(10) + "Contabilità" + Chr(13) + Chr(10), True)
+            My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\pratiche\cliente.csv", "Contenzioso" + vbCrLf + "Contabilità" + vbCrLf, True)
             My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\clienti\cliente.csv", "", True)
 
             For Each foundFile As String In My.Computer.FileSystem.GetFiles(
@@ -120,7 +120,7 @@ Application.StartupPath + "\clienti", FileIO.SearchOption.SearchTopLevelOnly, "*
         ' exists. The list is then rebuilt from the folder so the new client shows up, and the
         ' chosen client and case are chosen again.
         My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\clienti\" + clienteselezionato + ".csv", "", True)
-        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\pratiche\" + clienteselezionato + ".csv", "Pratica Generica" + Chr(13) + Chr(10), True)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\pratiche\" + clienteselezionato + ".csv", "Pratica Generica" + vbCrLf, True)
         Dim cliente = ComboBox1.SelectedItem, pratica = ComboBox2.SelectedItem
         ComboBox1.Items.Clear()
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(
@@ -140,7 +140,7 @@ Application.StartupPath + "\clienti\", FileIO.SearchOption.SearchTopLevelOnly, "
 
         nomepratica = InputBox("Inserisci nuova pratica", "Box per l'inserimento delle nuove pratiche")
         If nomepratica = "" Then Exit Sub
-        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\pratiche\" & ComboBox1.SelectedItem, nomepratica + Chr(13) + Chr(10), True)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\pratiche\" & ComboBox1.SelectedItem, nomepratica + vbCrLf, True)
 
         ' The chosen case stays chosen, as Arresta logs to it.
         Dim pratica = ComboBox2.SelectedItem
