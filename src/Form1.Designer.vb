@@ -35,7 +35,7 @@ Partial Class Form1
         Me.InserisciNuovoClienteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NuovaPraticaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ModificaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.DaImplementareToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ModificaEdEsaminaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.VisualizzaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ReportGiornalieroToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SchedaClienteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -131,16 +131,16 @@ Partial Class Form1
         '
         'ModificaToolStripMenuItem
         '
-        Me.ModificaToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DaImplementareToolStripMenuItem})
+        Me.ModificaToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ModificaEdEsaminaToolStripMenuItem})
         Me.ModificaToolStripMenuItem.Name = "ModificaToolStripMenuItem"
         Me.ModificaToolStripMenuItem.Size = New System.Drawing.Size(80, 24)
         Me.ModificaToolStripMenuItem.Text = "Modifica"
         '
-        'DaImplementareToolStripMenuItem
+        'ModificaEdEsaminaToolStripMenuItem
         '
-        Me.DaImplementareToolStripMenuItem.Name = "DaImplementareToolStripMenuItem"
-        Me.DaImplementareToolStripMenuItem.Size = New System.Drawing.Size(223, 26)
-        Me.DaImplementareToolStripMenuItem.Text = "Modifica ed Esamina"
+        Me.ModificaEdEsaminaToolStripMenuItem.Name = "ModificaEdEsaminaToolStripMenuItem"
+        Me.ModificaEdEsaminaToolStripMenuItem.Size = New System.Drawing.Size(223, 26)
+        Me.ModificaEdEsaminaToolStripMenuItem.Text = "Modifica ed Esamina"
         '
         'VisualizzaToolStripMenuItem
         '
@@ -214,7 +214,7 @@ Partial Class Form1
     Friend WithEvents InserisciNuovoClienteToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents NuovaPraticaToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ModificaToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents DaImplementareToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ModificaEdEsaminaToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents VisualizzaToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ReportGiornalieroToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents SchedaClienteToolStripMenuItem As ToolStripMenuItem

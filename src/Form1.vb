@@ -154,7 +154,7 @@ Application.StartupPath + "\clienti\", FileIO.SearchOption.SearchTopLevelOnly, "
     End Sub
 
 
-    Private Sub DaImplementareToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DaImplementareToolStripMenuItem.Click
+    Private Sub ModificaEdEsaminaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ModificaEdEsaminaToolStripMenuItem.Click
 
         If ComboBox1.SelectedIndex = -1 Then
             MsgBox("Non hai selezionato il cliente da visionare")

@@ -125,11 +125,11 @@ Public Class Form1Tests
     <Fact>
     Public Sub ModificaEdEsaminaShowsClientSessionsInForm2()
         Using form = Start()
-            Assert.Contains("Non hai selezionato il cliente", Assert.Single(Answering(AddressOf form.DaImplementareToolStripMenuItem.PerformClick)))
+            Assert.Contains("Non hai selezionato il cliente", Assert.Single(Answering(AddressOf form.ModificaEdEsaminaToolStripMenuItem.PerformClick)))
 
             File.WriteAllText(DataPath("clienti", "cliente.csv"), "Contenzioso;00:10:00;a;b" & vbCrLf & "Contabilità;01:00:00;c;d" & vbCrLf)
             form.ComboBox1.SelectedIndex = 0
-            form.DaImplementareToolStripMenuItem.PerformClick()
+            form.ModificaEdEsaminaToolStripMenuItem.PerformClick()
             Dim grid = CType(Application.OpenForms("Form2"), Form2).DataGridView1
             Dim rows = grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).
                 Select(Function(r) String.Join(";", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value)))
