@@ -9,7 +9,7 @@ Public Class Form1
     ' Start time of the session being timed, set by Button1_Click.
     Private thisday As DateTime
     ' Last answers to the Inserisci menu's input boxes.
-    Private clienteselezionato As String
+    Private nomecliente As String
     Private nomepratica As String
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -114,13 +114,13 @@ Application.StartupPath + "\clienti", FileIO.SearchOption.SearchTopLevelOnly, "*
     End Sub
 
     Private Sub InserisciNuovoClienteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles InserisciNuovoClienteToolStripMenuItem.Click
-        clienteselezionato = InputBox("Inserisci il nuovo cliente", "Box per l'inserimento dei nuovi clienti", "Inserisci il nome")
-        If clienteselezionato = "" Then Exit Sub
+        nomecliente = InputBox("Inserisci il nuovo cliente", "Box per l'inserimento dei nuovi clienti", "Inserisci il nome")
+        If nomecliente = "" Then Exit Sub
         ' Appending an empty string creates the file if it is missing and keeps it unchanged if it
         ' exists. The list is then rebuilt from the folder so the new client shows up, and the
         ' chosen client and case are chosen again.
-        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\clienti\" + clienteselezionato + ".csv", "", True)
-        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\pratiche\" + clienteselezionato + ".csv", "Pratica Generica" + vbCrLf, True)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\clienti\" + nomecliente + ".csv", "", True)
+        My.Computer.FileSystem.WriteAllText(Application.StartupPath + "\pratiche\" + nomecliente + ".csv", "Pratica Generica" + vbCrLf, True)
         Dim cliente = ComboBox1.SelectedItem, pratica = ComboBox2.SelectedItem
         ComboBox1.Items.Clear()
         For Each foundFile As String In My.Computer.FileSystem.GetFiles(
