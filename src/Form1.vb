@@ -38,7 +38,8 @@ Public Class Form1
         Button2.Text = thisdaystop.ToString
         ' Hours are counted from TotalHours, so days are kept: 26 h 3 min 4 s is written as
         ' "26:03:04".
-        Dim workdayhour = Int(thisdaystop.Subtract(thisday).TotalHours).ToString("00") + thisdaystop.Subtract(thisday).ToString("\:mm\:ss")
+        Dim elapsed = thisdaystop.Subtract(thisday)
+        Dim workdayhour = Int(elapsed.TotalHours).ToString("00") + elapsed.ToString("\:mm\:ss")
 
         ' ComboBox1 items are file names that already end in ".csv", so no extension is added.
         ' Start and stop times are read back from the button captions, which must still hold them
